@@ -20,13 +20,13 @@ Public Class SessionHelper
             If System.Web.HttpContext.Current.Session("User") Is Nothing Then
                 Dim usuario As Model.Esperanto.Usuarios = New Model.Esperanto.Usuarios()
                 usuario.UserId = -1
-                usuario.RolId = Model.Esperanto.Roles.Visitante
+                usuario.RolId = Model.Esperanto.RolEnum.Invitado
                 usuario.Nombre = String.Empty
                 usuario.Apellido1 = String.Empty
                 usuario.Apellido2 = String.Empty
                 usuario.Email = String.Empty
                 usuario.Direccion = String.Empty
-                usuario.Estado = Model.Esperanto.EstadosUser.Alta
+                usuario.Estado = Model.Esperanto.EstadoUsuario.Activo
                 usuario.FechaAlta = Now
                 usuario.Poblacion = String.Empty
                 usuario.NIF = String.Empty
@@ -123,7 +123,7 @@ Public Class SessionHelper
         IdIdioma = IdIdioma_Predeterminado
         Dim usuario As Model.Esperanto.Usuarios = New Model.Esperanto.Usuarios()
         usuario.UserId = -1
-        usuario.RolId = Model.Esperanto.Roles.Visitante
+        usuario.RolId = Model.Esperanto.RolEnum.Invitado
         usuario.Nombre = String.Empty
         usuario.Apellido1 = String.Empty
         usuario.Apellido2 = String.Empty

@@ -98,9 +98,9 @@ Namespace Esperanto
             Dim DiasRetornaMax As Integer = ConfigurationManager.AppSettings("FechaRetornaMax")
             Dim UserId As Integer?
 
-            If SessionHelper.User.RolId = Model.Esperanto.Roles.Super_Admin Then
-                UserId = Model.Esperanto.Roles.Ambos
-            ElseIf SessionHelper.User.RolId = Model.Esperanto.Roles.Usuario Then
+            If SessionHelper.User.RolId = Model.Esperanto.RolEnum.Administrador Then
+                UserId = Model.Esperanto.RolEnum.Buscador
+            ElseIf SessionHelper.User.RolId = Model.Esperanto.RolEnum.Usuario Then
                 UserId = SessionHelper.User.UserId
             End If
 

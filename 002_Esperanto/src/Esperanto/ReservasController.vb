@@ -60,9 +60,9 @@ Public Class ReservasController
       Dim _criterios As New Reservas
       Dim _Reservas As List(Of Reservas)
       Dim _UserId As Integer
-      If (SessionHelper.User.RolId = RolEnum.Admin) Then
+      If (SessionHelper.User.RolId = RolEnum.Administrador) Then
         _UserId = -1
-      ElseIf (SessionHelper.User.RolId = RolEnum.LectorVIP) Then
+      ElseIf (SessionHelper.User.RolId = RolEnum.Usuario) Then
         _UserId = SessionHelper.User.UserId
       End If
       Try

@@ -29,13 +29,13 @@ Public Class UsuariosController
       Dim _User As New Usuarios
       With _User
         .UserId = -1
-        .RolId = RolEnum.Invitados
+        .RolId = RolEnum.Invitado
         .Nombre = String.Empty
         .Apellido1 = String.Empty
         .Apellido2 = String.Empty
         .Email = String.Empty
         .Direccion = String.Empty
-        .Estado = EstadoEnum.Activo
+        .Estado = EstadoUsuario.Activo
         .FechaAlta = Now
         .Poblacion = String.Empty
         .NIF = String.Empty
@@ -56,7 +56,7 @@ Public Class UsuariosController
         .Apellido2 = String.Empty,
         .Email = String.Empty,
         .Direccion = String.Empty,
-        .Estado = EstadoEnum.Activo,
+        .Estado = EstadoUsuario.Activo,
         .FechaAlta = Now,
         .Poblacion = String.Empty,
         .NIF = String.Empty,
@@ -158,7 +158,7 @@ Public Class UsuariosController
       Dim _Criterios As Usuarios
       Dim _Usuarios As List(Of Usuarios)
       Try
-        If SessionHelper.User.RolId = RolEnum.Admin Then
+        If SessionHelper.User.RolId = RolEnum.Administrador Then
           _Criterios = New Usuarios
           With _Criterios
             .Nombre = Nombre
