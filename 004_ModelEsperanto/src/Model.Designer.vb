@@ -9,6 +9,21 @@ Imports System.Data.Objects.DataClasses
 Imports System.Runtime.Serialization
 Imports System.Xml.Serialization
 
+<Assembly: EdmSchemaAttribute()>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Libros_Autor", "Autor", RelationshipMultiplicity.One, GetType(Autor), "Libros", RelationshipMultiplicity.Many, GetType(Libros), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Libros_Editorial", "Editorial", RelationshipMultiplicity.One, GetType(Editorial), "Libros", RelationshipMultiplicity.Many, GetType(Libros), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Libros_Genero", "Genero", RelationshipMultiplicity.One, GetType(Genero), "Libros", RelationshipMultiplicity.Many, GetType(Libros), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Libros_IdiomaLibro", "IdiomaLibro", RelationshipMultiplicity.One, GetType(IdiomaLibro), "Libros", RelationshipMultiplicity.Many, GetType(Libros), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Libros_TipoDocumento", "TipoDocumento", RelationshipMultiplicity.One, GetType(TipoDocumento), "Libros", RelationshipMultiplicity.Many, GetType(Libros), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Reservas_Libros", "Libros", RelationshipMultiplicity.One, GetType(Libros), "Reservas", RelationshipMultiplicity.Many, GetType(Reservas), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Reservas_Usuarios", "Usuarios", RelationshipMultiplicity.One, GetType(Usuarios), "Reservas", RelationshipMultiplicity.Many, GetType(Reservas), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Reservas_EstadoReserva", "EstadoReserva", RelationshipMultiplicity.One, GetType(EstadoReserva), "Reservas", RelationshipMultiplicity.Many, GetType(Reservas), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Prestamos_Libros", "Libros", RelationshipMultiplicity.One, GetType(Libros), "Prestamos", RelationshipMultiplicity.Many, GetType(Prestamos), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Prestamos_Usuarios", "Usuarios", RelationshipMultiplicity.One, GetType(Usuarios), "Prestamos", RelationshipMultiplicity.Many, GetType(Prestamos), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Prestamos_Reservas", "Reservas", RelationshipMultiplicity.One, GetType(Reservas), "Prestamos", RelationshipMultiplicity.Many, GetType(Prestamos), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Prestamos_EstadoPrestamo", "EstadoPrestamo", RelationshipMultiplicity.One, GetType(EstadoPrestamo), "Prestamos", RelationshipMultiplicity.Many, GetType(Prestamos), True)>
+<Assembly: EdmRelationshipAttribute("EsperantoModel", "FK_Usuarios_Rol", "Rol", RelationshipMultiplicity.One, GetType(Rol), "Usuarios", RelationshipMultiplicity.Many, GetType(Usuarios), True)>
+
 '''<summary>
 '''No hay documentación disponible.
 '''</summary>
