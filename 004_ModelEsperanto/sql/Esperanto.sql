@@ -234,6 +234,196 @@ BEGIN
   SELECT e.* FROM EstadoReserva e;
 END//
 
+-- Books. The copies out of a book are its reservations in state Reservada and its loans in state
+-- Formalizado; the book is available while its Stock is above that.
+
+CREATE FUNCTION fn_CopiasFuera(p_LibroId INT) RETURNS INT
+READS SQL DATA
+BEGIN
+  RETURN (SELECT COUNT(*) FROM Reservas r WHERE r.LibroId = p_LibroId AND r.EstadoReservaId = 1)
+       + (SELECT COUNT(*) FROM Prestamos p WHERE p.LibroId = p_LibroId AND p.EstadoPrestamoId = 1);
+END//
+
+CREATE FUNCTION fn_Prestado(p_LibroId INT) RETURNS BOOLEAN
+READS SQL DATA
+BEGIN
+  RETURN EXISTS (SELECT 1 FROM Prestamos p WHERE p.LibroId = p_LibroId AND p.EstadoPrestamoId = 1);
+END//
+
+CREATE PROCEDURE spd_GetLibro(IN p_LibroId INT)
+BEGIN
+  SELECT l.* FROM Libros l WHERE l.LibroId = p_LibroId;
+END//
+
+CREATE PROCEDURE spd_AddLibro(IN p_Titulo VARCHAR(200), IN p_ISBN VARCHAR(20), IN p_TipoId INT, IN p_IdiomaId INT,
+  IN p_EditorialId INT, IN p_AutorId INT, IN p_GeneroId INT, IN p_Stock INT, IN p_Sinopsis TEXT)
+BEGIN
+  DECLARE v_LibroId INT;
+  INSERT INTO Libros (Titulo, ISBN, TipoId, IdiomaId, EditorialId, AutorId, GeneroId, Stock, Sinopsis)
+  VALUES (p_Titulo, p_ISBN, p_TipoId, p_IdiomaId, p_EditorialId, p_AutorId, p_GeneroId, p_Stock, p_Sinopsis);
+  SET v_LibroId = LAST_INSERT_ID();
+  SELECT v_LibroId AS LibroId;
+END//
+
+CREATE PROCEDURE spd_UpdateLibro(IN p_LibroId INT, IN p_Titulo VARCHAR(200), IN p_ISBN VARCHAR(20), IN p_TipoId INT,
+  IN p_IdiomaId INT, IN p_EditorialId INT, IN p_AutorId INT, IN p_GeneroId INT, IN p_Stock INT, IN p_Sinopsis TEXT)
+BEGIN
+  UPDATE Libros l
+  SET l.Titulo = p_Titulo, l.ISBN = p_ISBN, l.TipoId = p_TipoId, l.IdiomaId = p_IdiomaId,
+      l.EditorialId = p_EditorialId, l.AutorId = p_AutorId, l.GeneroId = p_GeneroId, l.Stock = p_Stock,
+      l.Sinopsis = p_Sinopsis
+  WHERE l.LibroId = p_LibroId;
+END//
+
+-- Disponibilidad: 1 available, 2 not available. Prestado: 1 has a loan in state Formalizado, 2 has none.
+CREATE PROCEDURE spd_SearchLibros(IN p_Titulo VARCHAR(200), IN p_EditorialId INT, IN p_Autor INT, IN p_Genero INT,
+  IN p_Disponibilidad INT, IN p_ISBN VARCHAR(20), IN p_IdiomaId INT, IN p_TipoId INT, IN p_Prestado INT)
+BEGIN
+  SELECT l.* FROM Libros l
+  WHERE (p_Titulo IS NULL OR p_Titulo = '' OR l.Titulo LIKE CONCAT('%', p_Titulo, '%'))
+    AND (p_EditorialId IS NULL OR p_EditorialId = -1 OR l.EditorialId = p_EditorialId)
+    AND (p_Autor IS NULL OR p_Autor = -1 OR l.AutorId = p_Autor)
+    AND (p_Genero IS NULL OR p_Genero = -1 OR l.GeneroId = p_Genero)
+    AND (p_ISBN IS NULL OR p_ISBN = '' OR l.ISBN LIKE CONCAT('%', p_ISBN, '%'))
+    AND (p_IdiomaId IS NULL OR p_IdiomaId = -1 OR l.IdiomaId = p_IdiomaId)
+    AND (p_TipoId IS NULL OR p_TipoId = -1 OR l.TipoId = p_TipoId)
+    AND (p_Disponibilidad IS NULL OR p_Disponibilidad = -1
+         OR (p_Disponibilidad = 1 AND l.Stock > fn_CopiasFuera(l.LibroId))
+         OR (p_Disponibilidad = 2 AND l.Stock <= fn_CopiasFuera(l.LibroId)))
+    AND (p_Prestado IS NULL OR p_Prestado = -1
+         OR (p_Prestado = 1 AND fn_Prestado(l.LibroId)) OR (p_Prestado = 2 AND NOT fn_Prestado(l.LibroId)));
+END//
+
+-- Reservations
+
+CREATE PROCEDURE spd_AddReserva(IN p_UserId INT, IN p_LibroId INT)
+BEGIN
+  DECLARE v_ReservaId INT;
+  IF (SELECT l.Stock FROM Libros l WHERE l.LibroId = p_LibroId) > fn_CopiasFuera(p_LibroId) THEN
+    INSERT INTO Reservas (UserId, LibroId, FechaReserva, FechaCancelacion, EstadoReservaId)
+    VALUES (p_UserId, p_LibroId, NOW(), NULL, 1);
+    SET v_ReservaId = LAST_INSERT_ID();
+  END IF;
+  SELECT r.* FROM Reservas r WHERE r.ReservaId = v_ReservaId;
+END//
+
+CREATE PROCEDURE spd_CancelarReserva(IN p_ReservaId INT)
+BEGIN
+  UPDATE Reservas r SET r.EstadoReservaId = 2, r.FechaCancelacion = NOW()
+  WHERE r.ReservaId = p_ReservaId AND r.EstadoReservaId = 1;
+  SELECT r.* FROM Reservas r WHERE r.ReservaId = p_ReservaId;
+END//
+
+CREATE PROCEDURE spd_GetReservasByUserId(IN p_UserId INT)
+BEGIN
+  SELECT r.* FROM Reservas r WHERE r.UserId = p_UserId AND r.EstadoReservaId = 1;
+END//
+
+CREATE PROCEDURE spd_GetReservaByReservaId(IN p_ReservaId INT)
+BEGIN
+  SELECT r.* FROM Reservas r WHERE r.ReservaId = p_ReservaId;
+END//
+
+CREATE PROCEDURE spd_SearchReservas(IN p_UserId INT, IN p_NIF VARCHAR(20), IN p_ReservaId INT, IN p_Titulo VARCHAR(200),
+  IN p_Autor INT, IN p_EstadoReserva INT, IN p_ISBN VARCHAR(20), IN p_FechaReservaIni DATETIME,
+  IN p_FechaReservaFin DATETIME, IN p_FechaCancelacionIni DATETIME, IN p_FechaCancelacionFin DATETIME)
+BEGIN
+  SELECT r.* FROM Reservas r
+  JOIN Libros l ON l.LibroId = r.LibroId
+  JOIN Usuarios u ON u.UserId = r.UserId
+  WHERE (p_UserId IS NULL OR p_UserId = -1 OR r.UserId = p_UserId)
+    AND (p_NIF IS NULL OR p_NIF = '' OR u.NIF LIKE CONCAT('%', p_NIF, '%'))
+    AND (p_ReservaId IS NULL OR p_ReservaId = -1 OR r.ReservaId = p_ReservaId)
+    AND (p_Titulo IS NULL OR p_Titulo = '' OR l.Titulo LIKE CONCAT('%', p_Titulo, '%'))
+    AND (p_Autor IS NULL OR p_Autor = -1 OR l.AutorId = p_Autor)
+    AND (p_EstadoReserva IS NULL OR p_EstadoReserva = -1 OR r.EstadoReservaId = p_EstadoReserva)
+    AND (p_ISBN IS NULL OR p_ISBN = '' OR l.ISBN LIKE CONCAT('%', p_ISBN, '%'))
+    AND (p_FechaReservaIni IS NULL OR DATE(r.FechaReserva) >= DATE(p_FechaReservaIni))
+    AND (p_FechaReservaFin IS NULL OR DATE(r.FechaReserva) <= DATE(p_FechaReservaFin))
+    AND (p_FechaCancelacionIni IS NULL OR DATE(r.FechaCancelacion) >= DATE(p_FechaCancelacionIni))
+    AND (p_FechaCancelacionFin IS NULL OR DATE(r.FechaCancelacion) <= DATE(p_FechaCancelacionFin));
+END//
+
+-- Loans
+
+CREATE PROCEDURE spd_AddPrestamo(IN p_ReservaId INT)
+BEGIN
+  DECLARE v_PrestamoId INT;
+  IF EXISTS (SELECT 1 FROM Reservas r WHERE r.ReservaId = p_ReservaId AND r.EstadoReservaId = 1) THEN
+    INSERT INTO Prestamos (LibroId, UserId, FechaPrestamo, FechaRetorno, Retornado, ReservaId, EstadoPrestamoId)
+    SELECT r.LibroId, r.UserId, NOW(), NULL, FALSE, r.ReservaId, 1 FROM Reservas r WHERE r.ReservaId = p_ReservaId;
+    SET v_PrestamoId = LAST_INSERT_ID();
+    UPDATE Reservas r SET r.EstadoReservaId = 3 WHERE r.ReservaId = p_ReservaId;
+  END IF;
+  SELECT p.* FROM Prestamos p WHERE p.PrestamoId = v_PrestamoId;
+END//
+
+CREATE PROCEDURE spd_GetPrestamosByUserId(IN p_UserId INT)
+BEGIN
+  SELECT p.* FROM Prestamos p WHERE p.UserId = p_UserId AND p.EstadoPrestamoId = 1;
+END//
+
+CREATE PROCEDURE spd_GetPrestamoByPrestamoId(IN p_PrestamoId INT)
+BEGIN
+  SELECT p.* FROM Prestamos p WHERE p.PrestamoId = p_PrestamoId;
+END//
+
+CREATE PROCEDURE spd_RetornarPestamo(IN p_PrestamoId INT)
+BEGIN
+  DECLARE v_PrestamoId INT;
+  UPDATE Prestamos p SET p.Retornado = TRUE, p.FechaRetorno = NOW(), p.EstadoPrestamoId = 2
+  WHERE p.PrestamoId = p_PrestamoId AND NOT p.Retornado;
+  IF ROW_COUNT() > 0 THEN
+    SET v_PrestamoId = p_PrestamoId;
+  END IF;
+  SELECT p.* FROM Prestamos p WHERE p.PrestamoId = v_PrestamoId;
+END//
+
+-- FueraPlazo: 1 keeps the loans whose return day (FechaRetorno, or today when not returned) is more
+-- than FechaRetornaMax days after FechaPrestamo, 2 keeps the others.
+CREATE PROCEDURE spd_SearchPrestamos(IN p_UserId INT, IN p_NIF VARCHAR(20), IN p_PrestamoId INT, IN p_Titulo VARCHAR(200),
+  IN p_Autor INT, IN p_EstadoPrestamo INT, IN p_ISBN VARCHAR(20), IN p_FechaPrestamoIni DATETIME,
+  IN p_FechaPrestamoFin DATETIME, IN p_FechaRetornoIni DATETIME, IN p_FechaRetornoFin DATETIME,
+  IN p_FueraPlazo INT, IN p_FechaRetornaMax INT)
+BEGIN
+  SELECT p.* FROM Prestamos p
+  JOIN Libros l ON l.LibroId = p.LibroId
+  JOIN Usuarios u ON u.UserId = p.UserId
+  WHERE (p_UserId IS NULL OR p_UserId = -1 OR p.UserId = p_UserId)
+    AND (p_NIF IS NULL OR p_NIF = '' OR u.NIF LIKE CONCAT('%', p_NIF, '%'))
+    AND (p_PrestamoId IS NULL OR p_PrestamoId = -1 OR p.PrestamoId = p_PrestamoId)
+    AND (p_Titulo IS NULL OR p_Titulo = '' OR l.Titulo LIKE CONCAT('%', p_Titulo, '%'))
+    AND (p_Autor IS NULL OR p_Autor = -1 OR l.AutorId = p_Autor)
+    AND (p_EstadoPrestamo IS NULL OR p_EstadoPrestamo = -1 OR p.EstadoPrestamoId = p_EstadoPrestamo)
+    AND (p_ISBN IS NULL OR p_ISBN = '' OR l.ISBN LIKE CONCAT('%', p_ISBN, '%'))
+    AND (p_FechaPrestamoIni IS NULL OR DATE(p.FechaPrestamo) >= DATE(p_FechaPrestamoIni))
+    AND (p_FechaPrestamoFin IS NULL OR DATE(p.FechaPrestamo) <= DATE(p_FechaPrestamoFin))
+    AND (p_FechaRetornoIni IS NULL OR DATE(p.FechaRetorno) >= DATE(p_FechaRetornoIni))
+    AND (p_FechaRetornoFin IS NULL OR DATE(p.FechaRetorno) <= DATE(p_FechaRetornoFin))
+    AND (p_FueraPlazo IS NULL OR p_FueraPlazo = -1
+         OR (p_FueraPlazo = 1 AND DATEDIFF(COALESCE(p.FechaRetorno, NOW()), p.FechaPrestamo) > p_FechaRetornaMax)
+         OR (p_FueraPlazo = 2 AND DATEDIFF(COALESCE(p.FechaRetorno, NOW()), p.FechaPrestamo) <= p_FechaRetornaMax));
+END//
+
+-- Prestado: 1 has a loan in state Formalizado, 2 has none.
+CREATE PROCEDURE spd_SearchUser(IN p_Nombre VARCHAR(50), IN p_Apellido1 VARCHAR(50), IN p_Apellido2 VARCHAR(50),
+  IN p_Telefono VARCHAR(20), IN p_NIF VARCHAR(20), IN p_Poblacion VARCHAR(100), IN p_Rol INT, IN p_Estado INT,
+  IN p_Prestado INT)
+BEGIN
+  SELECT u.* FROM Usuarios u
+  WHERE (p_Nombre IS NULL OR p_Nombre = '' OR u.Nombre LIKE CONCAT('%', p_Nombre, '%'))
+    AND (p_Apellido1 IS NULL OR p_Apellido1 = '' OR u.Apellido1 LIKE CONCAT('%', p_Apellido1, '%'))
+    AND (p_Apellido2 IS NULL OR p_Apellido2 = '' OR u.Apellido2 LIKE CONCAT('%', p_Apellido2, '%'))
+    AND (p_Telefono IS NULL OR p_Telefono = '' OR u.Telf LIKE CONCAT('%', p_Telefono, '%'))
+    AND (p_NIF IS NULL OR p_NIF = '' OR u.NIF LIKE CONCAT('%', p_NIF, '%'))
+    AND (p_Poblacion IS NULL OR p_Poblacion = '' OR u.Poblacion LIKE CONCAT('%', p_Poblacion, '%'))
+    AND (p_Rol IS NULL OR p_Rol = -1 OR u.RolId = p_Rol)
+    AND (p_Estado IS NULL OR p_Estado = -1 OR u.Estado = p_Estado)
+    AND (p_Prestado IS NULL OR p_Prestado = -1
+         OR (p_Prestado = 1 AND EXISTS (SELECT 1 FROM Prestamos p WHERE p.UserId = u.UserId AND p.EstadoPrestamoId = 1))
+         OR (p_Prestado = 2 AND NOT EXISTS (SELECT 1 FROM Prestamos p WHERE p.UserId = u.UserId AND p.EstadoPrestamoId = 1)));
+END//
+
 DELIMITER ;
 
 -- Seed data. Ids follow the code's enumerations; descriptions of roles, states, genres,
@@ -247,6 +437,11 @@ INSERT INTO Editorial (Descripcion) VALUES ('Edicions 62'), ('Alfaguara'), ('Ana
 INSERT INTO Genero (Descripcion) VALUES ('Novela'), ('Poesia'), ('Ensayo');
 INSERT INTO IdiomaLibro (Descripcion) VALUES ('Castellano'), ('Catala'), ('Ingles');
 INSERT INTO TipoDocumento (Descripcion) VALUES ('Libro'), ('Revista'), ('Comic');
+
+INSERT INTO Libros (Titulo, ISBN, TipoId, IdiomaId, EditorialId, AutorId, GeneroId, Stock, Sinopsis) VALUES
+  ('La plaça del Diamant', '9788429771000', 1, 2, 1, 1, 1, 2, 'La Colometa explica la seva vida a la Barcelona de la República i la guerra.'),
+  ('Don Quijote de la Mancha', '9788420412146', 1, 1, 2, 2, 1, 3, 'Un hidalgo que ha leído demasiados libros de caballerías sale a deshacer entuertos.'),
+  ('Veinte mil leguas de viaje submarino', '9788491050599', 1, 1, 3, 3, 1, 1, 'El capitán Nemo y el Nautilus recorren los océanos.');
 
 -- The administrator: NIF admin, password admin.
 INSERT INTO Usuarios (NIF, Nombre, Apellido1, Apellido2, Telf, Direccion, Poblacion, Email, Password,
