@@ -506,7 +506,32 @@ INSERT INTO Seed VALUES
   ('Comprobar', 'Comprobar', 'Comprova'),
   ('BuscarUsuarios', 'Buscar usuarios', 'Cercar usuaris'),
   ('Error', 'Error', 'Error'),
-  ('ErrorTexto', 'No se ha podido completar la operación.', 'No s''ha pogut completar l''operació.');
+  ('ErrorTexto', 'No se ha podido completar la operación.', 'No s''ha pogut completar l''operació.'),
+  ('BuscarLibros', 'Buscar libros', 'Cercar llibres'),
+  ('BuscarReservas', 'Buscar reservas', 'Cercar reserves'),
+  ('BuscarPrestamos', 'Buscar préstamos', 'Cercar préstecs'),
+  ('Titulo', 'Título', 'Títol'),
+  ('Autor', 'Autor', 'Autor'),
+  ('Editorial', 'Editorial', 'Editorial'),
+  ('Genero', 'Género', 'Gènere'),
+  ('Tipo', 'Tipo', 'Tipus'),
+  ('ISBN', 'ISBN', 'ISBN'),
+  ('Stock', 'Ejemplares', 'Exemplars'),
+  ('Sinopsis', 'Sinopsis', 'Sinopsi'),
+  ('Disponibilidad', 'Disponibilidad', 'Disponibilitat'),
+  ('Detalle', 'Detalle', 'Detall'),
+  ('Editar', 'Editar', 'Edita'),
+  ('Reservar', 'Reservar', 'Reserva'),
+  ('Cancelar', 'Cancelar', 'Cancel·la'),
+  ('Prestar', 'Prestar', 'Presta'),
+  ('Retornar', 'Devolver', 'Retorna'),
+  ('Reserva', 'Reserva', 'Reserva'),
+  ('Prestamo', 'Préstamo', 'Préstec'),
+  ('FechaReserva', 'Fecha de reserva', 'Data de reserva'),
+  ('FechaCancelacion', 'Fecha de cancelación', 'Data de cancel·lació'),
+  ('FechaPrestamo', 'Fecha de préstamo', 'Data de préstec'),
+  ('FechaRetorno', 'Fecha de devolución', 'Data de retorn'),
+  ('FueraPlazo', 'Fuera de plazo', 'Fora de termini');
 INSERT INTO Etiquetas (Etiqueta) SELECT s.Etiqueta FROM Seed s;
 INSERT INTO Traducciones (IdEtiqueta, IdIdioma, Traduccion)
   SELECT e.IdEtiqueta, 1, s.Castellano FROM Seed s JOIN Etiquetas e ON e.Etiqueta = s.Etiqueta

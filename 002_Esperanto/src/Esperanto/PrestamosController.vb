@@ -46,6 +46,7 @@ Namespace Esperanto
 
             Try
                 Prestamo = Business.Esperanto.PrestamosManager.Instance.AddPrestamo(ReservaId)
+                If Prestamo Is Nothing Then Return Content("Error")
                 SessionHelper.PrestamosUser.Add(Prestamo)
             Catch ex As Exception
                 Return Content("Error")

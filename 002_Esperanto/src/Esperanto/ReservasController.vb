@@ -41,6 +41,7 @@ Public Class ReservasController
       Dim _userId As Integer = SessionHelper.User.UserId
       Try
         _objReserva = ReservasManager.Instance().AddReserva(_userId, LibroId)
+        If _objReserva Is Nothing Then Return Content("Error")
         SessionHelper.ReservasUser.Add(_objReserva)
 
       Catch ex As Exception
