@@ -28,7 +28,7 @@ Public Class UsuariosManager
 
         Catch ex As Exception
 
-            _usuario = New Usuarios
+            Throw ex
 
         Finally
             context.Dispose()

@@ -1,4 +1,6 @@
 Imports System.Net
+Imports Business.Esperanto
+Imports Model.Esperanto
 Imports Xunit
 
 ''' <summary>The home, user and error pages, over HTTP against the site as scripts/start.sh serves it.</summary>
@@ -58,6 +60,11 @@ Public Class UsuariosSiteTests
         Assert.True(user.Id > 0)
         Assert.True(CInt(site.Post("/Usuarios/AddUser", SiteClient.RegistroFields(user.NIF, 2, "01/01/2000"))) <= 0)
         Assert.Equal("True", New SiteClient().Post("/Usuarios/Login", "NIF", user.NIF, "Pass", "pw"))
+
+        Dim asAdministrator As String() = SiteClient.RegistroFields(TestData.NewNIF(), 2, "01/01/2000")
+        asAdministrator(Array.IndexOf(asAdministrator, "ddlRol") + 1) = "1"
+        Dim id As Integer = CInt(New SiteClient().Post("/Usuarios/AddUser", asAdministrator))
+        Assert.Equal(CInt(RolEnum.Usuario), UsuariosManager.Instance.GetUser(id).RolId)
     End Sub
 
     <Fact>
@@ -71,7 +78,15 @@ Public Class UsuariosSiteTests
         Dim fields As String() = SiteClient.RegistroFields(user.NIF, 2, "18/05/1990")
         fields(1) = user.Id.ToString()
         fields(Array.IndexOf(fields, "txtNombre") + 1) = "Jordi"
+        fields(Array.IndexOf(fields, "ddlRol") + 1) = "1"
         Assert.Equal("1", site.Post("/Usuarios/UpdateUser", fields))
+        Assert.Equal(CInt(RolEnum.Usuario), UsuariosManager.Instance.GetUser(user.Id).RolId)
+
+        Dim other = Register(New SiteClient, 2)
+        Assert.DoesNotContain(other.NIF, site.Get("/Usuarios/Perfil?Id=" & other.Id))
+        fields(1) = other.Id.ToString()
+        Assert.Equal("0", site.Post("/Usuarios/UpdateUser", fields))
+        Assert.Equal("Joan", UsuariosManager.Instance.GetUser(other.Id).Nombre)
 
         Dim updated As String = SiteClient.LoggedIn("admin", "admin").Get("/Usuarios/Perfil?Id=" & user.Id)
         Assert.Contains("value=""Jordi""", updated)
@@ -83,6 +98,8 @@ Public Class UsuariosSiteTests
         Dim site As New SiteClient
         Dim user = Register(site, 2)
         Assert.Contains("action=""/Usuarios/RecoverPass""", site.Get("/Usuarios/recover"))
+        Assert.Equal("False", New SiteClient().Post("/Usuarios/UpdatePass", "UserId", user.Id.ToString(), "Password", "otra"))
+        Assert.Equal("True", New SiteClient().Post("/Usuarios/Login", "NIF", user.NIF, "Pass", "pw"))
 
         Assert.Equal("0", site.Post("/Usuarios/RecoverPass", "NIF", user.NIF, "Email", "other@example.org", "FechaNacimiento", "17/05/1990"))
         Dim id As String = site.Post("/Usuarios/RecoverPass", "NIF", user.NIF, "Email", "joan@example.org", "FechaNacimiento", "17/05/1990")
@@ -91,6 +108,7 @@ Public Class UsuariosSiteTests
 
         Assert.Equal("False", New SiteClient().Post("/Usuarios/Login", "NIF", user.NIF, "Pass", "pw"))
         Assert.Equal("True", New SiteClient().Post("/Usuarios/Login", "NIF", user.NIF, "Pass", "nova"))
+        Assert.True(CInt(site.Post("/Reservas/Reservar", "LibroId", TestData.AddLibro(1).ToString())) > 0)
     End Sub
 
     <Fact>
@@ -99,12 +117,14 @@ Public Class UsuariosSiteTests
         Dim site As SiteClient = SiteClient.LoggedIn("admin", "admin")
         Assert.Contains("action=""/Usuarios/Buscar""", site.Get("/Usuarios/Buscador"))
 
-        Dim results As String = site.Post("/Usuarios/Buscar", "Nombre", "", "Apellido1", "", "Apellido2", "", "Telefono", "",
-                                          "NIF", user.NIF, "Poblacion", "", "Rol", "-1", "Estado", "-1", "Prestado", "-1")
+        Dim criteria As String() = {"Nombre", "", "Apellido1", "", "Apellido2", "", "Telefono", "",
+                                    "NIF", user.NIF, "Poblacion", "", "Rol", "-1", "Estado", "-1", "Prestado", "-1"}
+        Dim results As String = site.Post("/Usuarios/Buscar", criteria)
         Assert.Contains(user.NIF, results)
         Assert.Contains("/Usuarios/Perfil/" & user.Id, results)
         Assert.DoesNotContain(">admin<", results)
         Assert.Contains("name=""NIF"" value=""" & user.NIF & """", site.Get("/Usuarios/Buscador"))
+        Assert.DoesNotContain(user.NIF, SiteClient.LoggedIn(user.NIF, "pw").Post("/Usuarios/Buscar", criteria))
     End Sub
 
     <Fact>

@@ -21,7 +21,7 @@ Public Class UsuariosController
         End If
 
       Catch ex As Exception
-        Return Content("False")
+        Return View("Error")
       End Try
       Return Content("True")
     End Function
@@ -67,6 +67,7 @@ Public Class UsuariosController
     Function Perfil(ByVal Id As Nullable(Of Integer)) As ActionResult
       Dim _objUser As New Usuarios
       If Not Id.HasValue Then Id = SessionHelper.User.UserId
+      If Id.Value <> SessionHelper.User.UserId AndAlso SessionHelper.User.RolId <> RolEnum.Administrador Then Return View("Error")
 
       Try
         _objUser = UsuariosManager.Instance.GetUser(Id.Value)
@@ -90,6 +91,8 @@ Public Class UsuariosController
         If _Id > 0 Then
           _objUser.UserId = _Id
           SessionHelper.User = _objUser
+          SessionHelper.ReservasUser = New List(Of Reservas)
+          SessionHelper.PrestamosUser = New List(Of Prestamos)
         End If
       Catch ex As Exception
         Return View("Error")
@@ -102,6 +105,7 @@ Public Class UsuariosController
 
       Dim _objUser As New Usuarios
       _objUser = GetUser(KeysCollections)
+      If _objUser.UserId <> SessionHelper.User.UserId AndAlso SessionHelper.User.RolId <> RolEnum.Administrador Then Return Content("0")
       Dim _result As Integer
       Try
         _result = UsuariosManager.Instance.UpdateUser(_objUser)
@@ -123,6 +127,8 @@ Public Class UsuariosController
         _usuario = UsuariosManager.Instance.Recover(NIF, Email, FechaNacimiento)
         If _usuario IsNot Nothing Then
           SessionHelper.User = _usuario
+          SessionHelper.ReservasUser = ReservasManager.Instance.GetReservasByUserId(_usuario.UserId)
+          SessionHelper.PrestamosUser = PrestamosManager.Instance.GetPrestamosByUserId(_usuario.UserId)
         Else
           Return Content("0")
         End If
@@ -135,6 +141,7 @@ Public Class UsuariosController
     End Function
     <HttpPost>
     Function UpdatePass(ByVal UserId As Integer, ByVal Password As String) As ActionResult
+      If UserId <> SessionHelper.User.UserId Then Return Content("False")
       Try
         UsuariosManager.Instance.UpdatePass(UserId, Password)
       Catch ex As Exception
@@ -157,6 +164,7 @@ Public Class UsuariosController
 
       Dim _Criterios As Usuarios
       Dim _Usuarios As List(Of Usuarios)
+      If SessionHelper.User.RolId <> RolEnum.Administrador Then Return View("Error")
       Try
         If SessionHelper.User.RolId = RolEnum.Administrador Then
           _Criterios = New Usuarios
@@ -225,12 +233,13 @@ Public Class UsuariosController
 
         .Poblacion = KeysCollections("txtPoblacion")
         .IdIdioma = KeysCollections("ddlIdioma")
-        .FechaAlta = Now
+        If .UserId = -1 Then .FechaAlta = Now
         .Direccion = KeysCollections("txtDireccion")
         .Telf = KeysCollections("txtTelf")
         .Estado = KeysCollections("ddlEstado")
         .RolId = KeysCollections("ddlRol")
         If .RolId = -1 Then .RolId = 2
+        If SessionHelper.User.RolId <> RolEnum.Administrador Then .RolId = If(.UserId = -1, RolEnum.Usuario, SessionHelper.User.RolId)
       End With
       Return _objUser
     End Function
