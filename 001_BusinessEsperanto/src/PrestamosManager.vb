@@ -114,6 +114,7 @@ Public Class PrestamosManager
         Try
 
             Dim r As Prestamos = context.spd_GetPrestamoByPrestamoId(PrestamoId).SingleOrDefault
+            If r Is Nothing Then Return Nothing
             r.LibrosReference.Load()
             r.Libros.AutorReference.Load()
             r.Libros.EditorialReference.Load()

@@ -114,6 +114,7 @@ Public Class ReservasManager
 
         Try
             Dim r As Reservas = context.spd_GetReservaByReservaId(ReservaId).SingleOrDefault
+            If r Is Nothing Then Return Nothing
             r.LibrosReference.Load()
             r.Libros.AutorReference.Load()
             r.Libros.EditorialReference.Load()

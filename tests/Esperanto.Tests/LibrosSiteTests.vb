@@ -79,6 +79,11 @@ Public Class LibrosSiteTests
         Dim guest As New SiteClient
         guest.Get("/Usuarios/Invitado")
         Assert.Equal("Error", guest.Post("/Reservas/Reservar", "LibroId", TestData.AddLibro(1).ToString()))
+
+        Dim registered As New SiteClient
+        registered.Get("/")
+        registered.Post("/Usuarios/AddUser", SiteClient.RegistroFields(TestData.NewNIF(), 2, "17/05/1990"))
+        Assert.True(CInt(registered.Post("/Reservas/Reservar", "LibroId", TestData.AddLibro(1).ToString())) > 0)
     End Sub
 
     <Fact>
@@ -106,7 +111,11 @@ Public Class LibrosSiteTests
     Public Sub J13_Cancel()
         Dim reader = NewReader()
         Dim reservaId As String = reader.Site.Post("/Reservas/Reservar", "LibroId", TestData.AddLibro(1).ToString())
-        Assert.Equal(reservaId, reader.Site.Get("/Reservas/Cancelar?ReservaId=" & reservaId))
+        Assert.Equal("Error", NewReader().Site.Post("/Reservas/Cancelar", "ReservaId", reservaId))
+        Assert.NotEqual(reservaId, reader.Site.Get("/Reservas/Cancelar?ReservaId=" & reservaId))
+        Assert.Equal(CInt(EstadoReservaEnum.Reservada), ReservasManager.Instance.GetReserva(CInt(reservaId)).EstadoReservaId)
+
+        Assert.Equal(reservaId, reader.Site.Post("/Reservas/Cancelar", "ReservaId", reservaId))
         Assert.Equal(CInt(EstadoReservaEnum.Cancelada), ReservasManager.Instance.GetReserva(CInt(reservaId)).EstadoReservaId)
     End Sub
 

@@ -82,6 +82,7 @@ Namespace Esperanto
             Catch ex As Exception
                 Return View("Error")
             End Try
+            If Prestamo Is Nothing Then Return View("Error")
 
             Return PartialView("_PartialPrestamo", Prestamo)
 
@@ -119,6 +120,7 @@ Namespace Esperanto
                     .PrestamoId = If(PrestamoId <> String.Empty, PrestamoId, Model.Esperanto.Generales.ValorNuloINT)
                     .Usuarios = New Model.Esperanto.Usuarios
                     .Usuarios.NIF = NIF
+                    .FueraPlazo = FueraPlazo
                 End With
 
                 SessionHelper.BuscadorPrestamos = CriteriosBusqueda

@@ -74,10 +74,10 @@ Public Class ReservasController
           .Libros.AutorId = AutorId
           .Libros.ISBN = ISBN
           .EstadoReservaId = EstadoReserva
-          .FechaReservaIni = If(FechaReservaIni Is Nothing, Nothing, FechaReservaIni.Value)
-          .FechaReservaFin = If(FechaReservaFin Is Nothing, Nothing, FechaReservaFin.Value)
-          .FechaCancelacionIni = If(FechaCancelacionIni Is Nothing, Nothing, FechaCancelacionIni.Value)
-          .FechaCancelacionFin = If(FechaCancelacionFin Is Nothing, Nothing, FechaCancelacionFin.Value)
+          .FechaReservaIni = FechaReservaIni
+          .FechaReservaFin = FechaReservaFin
+          .FechaCancelacionIni = FechaCancelacionIni
+          .FechaCancelacionFin = FechaCancelacionFin
           .ReservaId = If(ReservaId <> String.Empty, CInt(ReservaId), -1)
           .Usuarios = New Usuarios
           .Usuarios.NIF = NIF
@@ -94,8 +94,11 @@ Public Class ReservasController
       End Try
       Return PartialView("_PartialResultadoReservas", _Reservas)
     End Function
+    <HttpPost>
     Function Cancelar(ByVal ReservaId As Integer) As ActionResult
       Try
+        Dim _objReserva As Reservas = ReservasManager.Instance().GetReserva(ReservaId)
+        If SessionHelper.User.RolId <> RolEnum.Administrador AndAlso (_objReserva Is Nothing OrElse _objReserva.UserId <> SessionHelper.User.UserId) Then Return Content("Error")
         ReservasManager.Instance().Cancelar(ReservaId)
         SessionHelper.ReservasUser = (From _reserva As Reservas In SessionHelper.ReservasUser
                                       Where Not _reserva.ReservaId = ReservaId
@@ -116,6 +119,7 @@ Public Class ReservasController
       Catch ex As Exception
         Return View("Error")
       End Try
+      If _Reserva Is Nothing Then Return View("Error")
 
       Return PartialView("_PartialReserva", _Reserva)
     End Function
