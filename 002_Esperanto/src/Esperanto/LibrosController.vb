@@ -67,10 +67,11 @@ Namespace Esperanto
 
         <ValidateInputAttribute(False)>
         Function NuevoLibro(KeysCollections As FormCollection) As ActionResult
-            Dim Libro As Model.Esperanto.Libros = GetLibro(KeysCollections)
+            Dim Libro As Model.Esperanto.Libros
             Dim returnValue As Integer
 
             Try
+                Libro = GetLibro(KeysCollections)
                 returnValue = Business.Esperanto.LibrosManager.Instance.AddLibro(Libro)
             Catch ex As Exception
                 Return Content("Error")
@@ -82,10 +83,11 @@ Namespace Esperanto
 
         <ValidateInputAttribute(False)>
         Function EditarLibro(KeysCollections As FormCollection) As ActionResult
-            Dim Libro As Model.Esperanto.Libros = GetLibro(KeysCollections)
+            Dim Libro As Model.Esperanto.Libros
             Dim returnValue As Integer
 
             Try
+                Libro = GetLibro(KeysCollections)
                 returnValue = Business.Esperanto.LibrosManager.Instance.EditLibro(Libro)
             Catch ex As Exception
                 Return View("Error")
