@@ -191,7 +191,7 @@ Public Module HtmlExtensions
     ''' Publisher names are shown as stored and are not translated.
     ''' </summary>
     <Extension>
-    Public Function DropDowEditorial(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional SelectedId As Object = 0) As MvcHtmlString
+    Public Function DropDownEditorial(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional SelectedId As Object = 0) As MvcHtmlString
         Dim list As List(Of Model.Esperanto.Editorial) = New List(Of Model.Esperanto.Editorial)
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 

@@ -2,7 +2,7 @@
 <h1>@Translation(Html, "BuscarLibros")</h1>
 <form action="@Url.Action("Buscar", "Libros")" method="post" data-target="resultados">
     <label>@Translation(Html, "Titulo") <input type="text" name="Titulo" value="@Model.Titulo" /></label>
-    <label>@Translation(Html, "Editorial") @Html.DropDowEditorial("EditorialId", "", Model.EditorialId)</label>
+    <label>@Translation(Html, "Editorial") @Html.DropDownEditorial("EditorialId", "", Model.EditorialId)</label>
     <label>@Translation(Html, "Autor") @Html.DropDownAutor("AutorId", "", Model.AutorId)</label>
     <label>@Translation(Html, "Genero") @Html.DropDownGenero("GeneroId", "", Model.GeneroId)</label>
     <label>@Translation(Html, "Disponibilidad") @Html.DropDownDisponibilidad("Disponibilidad", "", Model.Disponible)</label>

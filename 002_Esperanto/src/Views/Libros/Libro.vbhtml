@@ -8,7 +8,7 @@ End Code
     <input type="hidden" name="hdnLibroId" value="@Model.LibroId" />
     <p><label>@Translation(Html, "Titulo") <input type="text" name="txtTitulo" value="@Model.Titulo" /></label></p>
     <p><label>@Translation(Html, "Autor") @Html.DropDownAutor("ddlAutor", "", Model.AutorId)</label></p>
-    <p><label>@Translation(Html, "Editorial") @Html.DropDowEditorial("ddlEditorial", "", Model.EditorialId)</label></p>
+    <p><label>@Translation(Html, "Editorial") @Html.DropDownEditorial("ddlEditorial", "", Model.EditorialId)</label></p>
     <p><label>@Translation(Html, "Genero") @Html.DropDownGenero("ddlGenero", "", Model.GeneroId)</label></p>
     <p><label>@Translation(Html, "Idioma") @Html.DropDownIdiomaLibro("ddlIdiomaLibro", "", Model.IdiomaId)</label></p>
     <p><label>@Translation(Html, "Tipo") @Html.DropDownTipoDocumento("ddlTipoDocumento", "", Model.TipoId)</label></p>
