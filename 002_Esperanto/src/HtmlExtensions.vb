@@ -67,7 +67,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.UsuariosManager.Instance.Get_Rol
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ' SelectedId is an Object, so the comparison with the role id is resolved at run time.
             ' MVC's DropDownList still lets a ViewData or ModelState value under the same Name
             ' override Selected.
@@ -88,9 +88,9 @@ Public Module HtmlExtensions
  
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
         Dim list = New List(Of Object)
-        list.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
-        list.Add(New SelectListItem With {.Value = 1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Activo")})
-        list.Add(New SelectListItem With {.Value = 0, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Inactivo")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.EstadoUsuario.Activo, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Activo")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.EstadoUsuario.Inactivo, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Inactivo")})
 
         ' Inside the With block, .Value is the value just assigned, now a string such as "-1", and
         ' it is compared with SelectedId at run time.
@@ -105,9 +105,9 @@ Public Module HtmlExtensions
 
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
         Dim list = New List(Of Object)
-        list.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
-        list.Add(New SelectListItem With {.Value = 1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Castellano")})
-        list.Add(New SelectListItem With {.Value = 2, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Catala")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.IdiomaEnum.Castellano, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Castellano")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.IdiomaEnum.Catala, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Catala")})
 
         ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.Value, .Text = item.Text, .Selected = (.Value = SelectedId)}) _
                                    .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
@@ -122,7 +122,7 @@ Public Module HtmlExtensions
 
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
         Dim list = New List(Of Object)
-        list.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
         list.Add(New SelectListItem With {.Value = 1, .Text = "Si"})
         list.Add(New SelectListItem With {.Value = 2, .Text = "No"})
 
@@ -143,7 +143,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.LibrosManager.Instance.Get_Autor
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.AutorId, .Text = item.Descripcion.Trim(), .Selected = (item.AutorId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If
@@ -162,7 +162,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.LibrosManager.Instance.GetIdiomaLibro
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.IdiomaId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()), .Selected = (item.IdiomaId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If
@@ -178,7 +178,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.LibrosManager.Instance.GetTipoLibro
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.TipoId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()), .Selected = (item.TipoId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If
@@ -197,7 +197,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.LibrosManager.Instance.Get_Editorial
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.EditorialId, .Text = item.Descripcion.Trim(), .Selected = (item.EditorialId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If
@@ -212,7 +212,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.LibrosManager.Instance.Get_Genero
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.GeneroId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()).Trim(), .Selected = (item.GeneroId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If
@@ -229,7 +229,7 @@ Public Module HtmlExtensions
 
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
         Dim list = New List(Of Object)
-        list.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
         list.Add(New SelectListItem With {.Value = 1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "Disponible")})
         list.Add(New SelectListItem With {.Value = 2, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "NoDisponible")})
 
@@ -249,8 +249,8 @@ Public Module HtmlExtensions
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
         Dim list = New List(Of Object)
         ' Both Si and No are literal texts that are not translated, as in DropDownPlazo.
-        Dim SelectedId As Integer = -1
-        list.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+        Dim SelectedId As Integer = Model.Esperanto.Generales.ValorNuloINT
+        list.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
         list.Add(New SelectListItem With {.Value = 1, .Text = "Si"})
         list.Add(New SelectListItem With {.Value = 2, .Text = "No"})
 
@@ -271,7 +271,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.PrestamosManager.Instance.GetEstadoPrestamo
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.EstadoPrestamoId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()).Trim(), .Selected = (item.EstadoPrestamoId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If
@@ -290,7 +290,7 @@ Public Module HtmlExtensions
 
         list = Business.Esperanto.ReservasManager.Instance.GetEstadosReserva
         If Not list Is Nothing Then
-            ListaSelect.Add(New SelectListItem With {.Value = -1, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
+            ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.EstadoReservaId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()).Trim(), .Selected = (item.EstadoReservaId = SelectedId)}) _
                                     .OrderBy(Function(s) IIf(s.Value = 0, "", s.Text)))
         End If

@@ -19,7 +19,7 @@ Public Class SessionHelper
         Get
             If System.Web.HttpContext.Current.Session("User") Is Nothing Then
                 Dim usuario As Model.Esperanto.Usuarios = New Model.Esperanto.Usuarios()
-                usuario.UserId = -1
+                usuario.UserId = Model.Esperanto.Generales.ValorNuloINT
                 usuario.RolId = Model.Esperanto.RolEnum.Invitado
                 usuario.Nombre = String.Empty
                 usuario.Apellido1 = String.Empty
@@ -122,14 +122,14 @@ Public Class SessionHelper
     Public Shared Sub Reset()
         IdIdioma = IdIdioma_Predeterminado
         Dim usuario As Model.Esperanto.Usuarios = New Model.Esperanto.Usuarios()
-        usuario.UserId = -1
+        usuario.UserId = Model.Esperanto.Generales.ValorNuloINT
         usuario.RolId = Model.Esperanto.RolEnum.Invitado
         usuario.Nombre = String.Empty
         usuario.Apellido1 = String.Empty
         usuario.Apellido2 = String.Empty
         usuario.Email = String.Empty
         usuario.Direccion = String.Empty
-        usuario.Estado = 1
+        usuario.Estado = Model.Esperanto.EstadoUsuario.Activo
         usuario.FechaAlta = Now
         usuario.Poblacion = String.Empty
         usuario.NIF = String.Empty

@@ -101,7 +101,7 @@ Namespace Esperanto
             Dim UserId As Integer?
 
             If SessionHelper.User.RolId = Model.Esperanto.RolEnum.Administrador Then
-                UserId = Model.Esperanto.RolEnum.Buscador
+                UserId = Model.Esperanto.Generales.ValorNuloINT
             ElseIf SessionHelper.User.RolId = Model.Esperanto.RolEnum.Usuario Then
                 UserId = SessionHelper.User.UserId
             End If

@@ -18,14 +18,14 @@ Public Class ReservasController
         With _criterios
           .Libros = New Libros
           .Libros.Titulo = String.Empty
-          .Libros.AutorId = -1
-          .Libros.EditorialId = -1
-          .Libros.GeneroId = -1
+          .Libros.AutorId = Generales.ValorNuloINT
+          .Libros.EditorialId = Generales.ValorNuloINT
+          .Libros.GeneroId = Generales.ValorNuloINT
           .Libros.ISBN = String.Empty
-          .ReservaId = -1
+          .ReservaId = Generales.ValorNuloINT
           .Usuarios = New Usuarios
           .Usuarios.NIF = String.Empty
-          .EstadoReservaId = -1
+          .EstadoReservaId = Generales.ValorNuloINT
           .FechaReservaIni = Nothing
           .FechaReservaFin = Nothing
           .FechaCancelacionIni = Nothing
@@ -62,7 +62,7 @@ Public Class ReservasController
       Dim _Reservas As List(Of Reservas)
       Dim _UserId As Integer
       If (SessionHelper.User.RolId = RolEnum.Administrador) Then
-        _UserId = -1
+        _UserId = Generales.ValorNuloINT
       ElseIf (SessionHelper.User.RolId = RolEnum.Usuario) Then
         _UserId = SessionHelper.User.UserId
       End If
@@ -78,14 +78,14 @@ Public Class ReservasController
           .FechaReservaFin = FechaReservaFin
           .FechaCancelacionIni = FechaCancelacionIni
           .FechaCancelacionFin = FechaCancelacionFin
-          .ReservaId = If(ReservaId <> String.Empty, CInt(ReservaId), -1)
+          .ReservaId = If(ReservaId <> String.Empty, CInt(ReservaId), Generales.ValorNuloINT)
           .Usuarios = New Usuarios
           .Usuarios.NIF = NIF
         End With
         SessionHelper.BuscadorReservas = _criterios
 
 
-        _Reservas = ReservasManager.Instance().Buscar(If(ReservaId <> String.Empty, CInt(ReservaId), -1), _UserId, NIF, Titulo, AutorId, ISBN, EstadoReserva,
+        _Reservas = ReservasManager.Instance().Buscar(If(ReservaId <> String.Empty, CInt(ReservaId), Generales.ValorNuloINT), _UserId, NIF, Titulo, AutorId, ISBN, EstadoReserva,
                                                       FechaReservaIni, FechaReservaFin, FechaCancelacionIni, FechaCancelacionFin)
 
       Catch ex As Exception

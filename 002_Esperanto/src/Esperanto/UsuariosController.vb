@@ -28,7 +28,7 @@ Public Class UsuariosController
     Function Invitado() As ActionResult
       Dim _User As New Usuarios
       With _User
-        .UserId = -1
+        .UserId = Generales.ValorNuloINT
         .RolId = RolEnum.Invitado
         .Nombre = String.Empty
         .Apellido1 = String.Empty
@@ -49,8 +49,8 @@ Public Class UsuariosController
 
     Function Registro() As ActionResult
       Dim _objUser As Usuarios = New Usuarios With {
-        .UserId = -1,
-        .RolId = -1,
+        .UserId = Generales.ValorNuloINT,
+        .RolId = Generales.ValorNuloINT,
         .Nombre = String.Empty,
         .Apellido1 = String.Empty,
         .Apellido2 = String.Empty,
@@ -196,14 +196,14 @@ Public Class UsuariosController
 
         _criterios = New Usuarios
         With _criterios
-          .UserId = -1
-          .RolId = -1
+          .UserId = Generales.ValorNuloINT
+          .RolId = Generales.ValorNuloINT
           .Nombre = String.Empty
           .Apellido1 = String.Empty
           .Apellido2 = String.Empty
           .Email = String.Empty
           .Direccion = String.Empty
-          .Estado = -1
+          .Estado = EstadoUsuario.Ninguno
           .FechaAlta = Now
           .Poblacion = String.Empty
           .NIF = String.Empty
@@ -233,13 +233,13 @@ Public Class UsuariosController
 
         .Poblacion = KeysCollections("txtPoblacion")
         .IdIdioma = KeysCollections("ddlIdioma")
-        If .UserId = -1 Then .FechaAlta = Now
+        If .UserId = Generales.ValorNuloINT Then .FechaAlta = Now
         .Direccion = KeysCollections("txtDireccion")
         .Telf = KeysCollections("txtTelf")
         .Estado = KeysCollections("ddlEstado")
         .RolId = KeysCollections("ddlRol")
-        If .RolId = -1 Then .RolId = 2
-        If SessionHelper.User.RolId <> RolEnum.Administrador Then .RolId = If(.UserId = -1, RolEnum.Usuario, SessionHelper.User.RolId)
+        If .RolId = Generales.ValorNuloINT Then .RolId = RolEnum.Usuario
+        If SessionHelper.User.RolId <> RolEnum.Administrador Then .RolId = If(.UserId = Generales.ValorNuloINT, RolEnum.Usuario, SessionHelper.User.RolId)
       End With
       Return _objUser
     End Function

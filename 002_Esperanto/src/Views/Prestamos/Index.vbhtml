@@ -1,7 +1,7 @@
 @ModelType Model.Esperanto.Prestamos
 <h1>@Translation(Html, "BuscarPrestamos")</h1>
 <form action="@Url.Action("Buscar", "Prestamos")" method="post" data-target="resultados">
-    <label>@Translation(Html, "Prestamo") <input type="text" name="PrestamoId" value="@(If(Model.PrestamoId = -1, "", Model.PrestamoId.ToString()))" /></label>
+    <label>@Translation(Html, "Prestamo") <input type="text" name="PrestamoId" value="@(If(Model.PrestamoId = Generales.ValorNuloINT, "", Model.PrestamoId.ToString()))" /></label>
     <label>@Translation(Html, "NIF") <input type="text" name="NIF" value="@Model.Usuarios.NIF" /></label>
     <label>@Translation(Html, "Titulo") <input type="text" name="Titulo" value="@Model.Libros.Titulo" /></label>
     <label>@Translation(Html, "Autor") @Html.DropDownAutor("AutorId", "", Model.Libros.AutorId)</label>

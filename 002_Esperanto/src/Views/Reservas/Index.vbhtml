@@ -1,7 +1,7 @@
 @ModelType Model.Esperanto.Reservas
 <h1>@Translation(Html, "BuscarReservas")</h1>
 <form action="@Url.Action("Buscar", "Reservas")" method="post" data-target="resultados">
-    <label>@Translation(Html, "Reserva") <input type="text" name="ReservaId" value="@(If(Model.ReservaId = -1, "", Model.ReservaId.ToString()))" /></label>
+    <label>@Translation(Html, "Reserva") <input type="text" name="ReservaId" value="@(If(Model.ReservaId = Generales.ValorNuloINT, "", Model.ReservaId.ToString()))" /></label>
     <label>@Translation(Html, "NIF") <input type="text" name="NIF" value="@Model.Usuarios.NIF" /></label>
     <label>@Translation(Html, "Titulo") <input type="text" name="Titulo" value="@Model.Libros.Titulo" /></label>
     <label>@Translation(Html, "Autor") @Html.DropDownAutor("AutorId", "", Model.Libros.AutorId)</label>

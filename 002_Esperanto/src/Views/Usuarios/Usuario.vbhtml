@@ -1,6 +1,6 @@
 @ModelType Model.Esperanto.Usuarios
 @Code
-    Dim Nuevo As Boolean = (Model.UserId = -1)
+    Dim Nuevo As Boolean = (Model.UserId = Generales.ValorNuloINT)
 End Code
 <h1>@Translation(Html, If(Nuevo, "Registro", "Perfil"))</h1>
 <form action="@Url.Action(If(Nuevo, "AddUser", "UpdateUser"), "Usuarios")" method="post">
