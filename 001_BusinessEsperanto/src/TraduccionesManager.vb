@@ -15,15 +15,12 @@ Public NotInheritable Class TraduccionesManager
 
     Public Function GetAllTraducciones(ByVal IdIdioma As Integer) As List(Of vwTraducciones)
 
-        Dim sw As Stopwatch = Stopwatch.StartNew
-
         Dim Traducciones As List(Of vwTraducciones) = Nothing
 
         Dim cont As New EsperantoEntities
         Try
 
             Traducciones = cont.spd_PI_Get_Traducciones(System.String.Empty, IdIdioma).ToList
-            sw.Stop()
 
         Catch ex As Exception
         Finally

@@ -62,10 +62,9 @@ Public Module HtmlExtensions
     ''' </summary>
     <Extension>
     Public Function DropDownRol(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional ExcludeInvitado As Boolean = False, Optional SelectedId As Object = 0) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.Rol) = New List(Of Model.Esperanto.Rol)
+        Dim list As List(Of Model.Esperanto.Rol) = Business.Esperanto.UsuariosManager.Instance.Get_Rol
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.UsuariosManager.Instance.Get_Rol
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ' SelectedId is an Object, so the comparison with the role id is resolved at run time.
@@ -138,10 +137,9 @@ Public Module HtmlExtensions
     ''' </summary>
     <Extension>
     Public Function DropDownAutor(ByRef helper As HtmlHelper, Name As String, CssStyle As String, SelectedId As Integer) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.Autor) = New List(Of Model.Esperanto.Autor)
+        Dim list As List(Of Model.Esperanto.Autor) = Business.Esperanto.LibrosManager.Instance.Get_Autor
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.LibrosManager.Instance.Get_Autor
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.AutorId, .Text = item.Descripcion.Trim(), .Selected = (item.AutorId = SelectedId)}) _
@@ -157,10 +155,9 @@ Public Module HtmlExtensions
     ''' </summary>
     <Extension>
     Public Function DropDownIdiomaLibro(ByRef helper As HtmlHelper, Name As String, CssStyle As String, SelectedId As Integer) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.IdiomaLibro) = New List(Of Model.Esperanto.IdiomaLibro)
+        Dim list As List(Of Model.Esperanto.IdiomaLibro) = Business.Esperanto.LibrosManager.Instance.GetIdiomaLibro
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.LibrosManager.Instance.GetIdiomaLibro
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.IdiomaId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()), .Selected = (item.IdiomaId = SelectedId)}) _
@@ -173,10 +170,9 @@ Public Module HtmlExtensions
 
     <Extension>
     Public Function DropDownTipoDocumento(ByRef helper As HtmlHelper, Name As String, CssStyle As String, SelectedId As Integer) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.TipoDocumento) = New List(Of Model.Esperanto.TipoDocumento)
+        Dim list As List(Of Model.Esperanto.TipoDocumento) = Business.Esperanto.LibrosManager.Instance.GetTipoLibro
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.LibrosManager.Instance.GetTipoLibro
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.TipoId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()), .Selected = (item.TipoId = SelectedId)}) _
@@ -192,10 +188,9 @@ Public Module HtmlExtensions
     ''' </summary>
     <Extension>
     Public Function DropDownEditorial(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional SelectedId As Object = 0) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.Editorial) = New List(Of Model.Esperanto.Editorial)
+        Dim list As List(Of Model.Esperanto.Editorial) = Business.Esperanto.LibrosManager.Instance.Get_Editorial
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.LibrosManager.Instance.Get_Editorial
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.EditorialId, .Text = item.Descripcion.Trim(), .Selected = (item.EditorialId = SelectedId)}) _
@@ -207,10 +202,9 @@ Public Module HtmlExtensions
 
     <Extension>
     Public Function DropDownGenero(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional SelectedId As Object = 0) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.Genero) = New List(Of Model.Esperanto.Genero)
+        Dim list As List(Of Model.Esperanto.Genero) = Business.Esperanto.LibrosManager.Instance.Get_Genero
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.LibrosManager.Instance.Get_Genero
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.GeneroId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()).Trim(), .Selected = (item.GeneroId = SelectedId)}) _
@@ -266,10 +260,9 @@ Public Module HtmlExtensions
     ''' </summary>
     <Extension>
     Public Function DropDownEstadosPrestamos(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional SelectedId As Object = 0) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.EstadoPrestamo) = New List(Of Model.Esperanto.EstadoPrestamo)
+        Dim list As List(Of Model.Esperanto.EstadoPrestamo) = Business.Esperanto.PrestamosManager.Instance.GetEstadoPrestamo
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.PrestamosManager.Instance.GetEstadoPrestamo
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.EstadoPrestamoId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()).Trim(), .Selected = (item.EstadoPrestamoId = SelectedId)}) _
@@ -285,10 +278,9 @@ Public Module HtmlExtensions
     ''' </summary>
     <Extension>
     Public Function DropDownEstadosReserva(ByRef helper As HtmlHelper, Name As String, CssStyle As String, Optional SelectedId As Object = 0) As MvcHtmlString
-        Dim list As List(Of Model.Esperanto.EstadoReserva) = New List(Of Model.Esperanto.EstadoReserva)
+        Dim list As List(Of Model.Esperanto.EstadoReserva) = Business.Esperanto.ReservasManager.Instance.GetEstadosReserva
         Dim ListaSelect As List(Of SelectListItem) = New List(Of SelectListItem)
 
-        list = Business.Esperanto.ReservasManager.Instance.GetEstadosReserva
         If Not list Is Nothing Then
             ListaSelect.Add(New SelectListItem With {.Value = Model.Esperanto.Generales.ValorNuloINT, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, "DefaultOption")})
             ListaSelect.AddRange(list.Select(Function(item) New SelectListItem With {.Value = item.EstadoReservaId, .Text = CacheHelper.Traduccio(SessionHelper.IdIdioma, item.Descripcion.Trim()).Trim(), .Selected = (item.EstadoReservaId = SelectedId)}) _

@@ -11,13 +11,12 @@ Namespace Esperanto
 
         Function Index() As ActionResult
 
-            Dim xPrestamos As Model.Esperanto.Prestamos = New Model.Esperanto.Prestamos
-            Dim fechaDefecto As DateTime?
+            Dim Criterios As Model.Esperanto.Prestamos = New Model.Esperanto.Prestamos
 
             If SessionHelper.BuscadorPrestamos IsNot Nothing Then
-                xPrestamos = SessionHelper.BuscadorPrestamos
+                Criterios = SessionHelper.BuscadorPrestamos
             Else
-                With xPrestamos
+                With Criterios
                     .Libros = New Model.Esperanto.Libros
                     .Libros.Titulo = String.Empty
                     .Libros.AutorId = Model.Esperanto.Generales.ValorNuloINT
@@ -28,15 +27,15 @@ Namespace Esperanto
                     .Usuarios = New Model.Esperanto.Usuarios
                     .Usuarios.NIF = String.Empty
                     .EstadoPrestamoId = Model.Esperanto.Generales.ValorNuloINT
-                    .FechaPrestamoIni = fechaDefecto
-                    .FechaPrestamoFin = fechaDefecto
-                    .FechaRetornoIni = fechaDefecto
-                    .FechaRetornoFin = fechaDefecto
+                    .FechaPrestamoIni = Nothing
+                    .FechaPrestamoFin = Nothing
+                    .FechaRetornoIni = Nothing
+                    .FechaRetornoFin = Nothing
                     .FueraPlazo = Model.Esperanto.Generales.ValorNuloINT
                 End With
             End If
 
-            Return View(xPrestamos)
+            Return View(Criterios)
 
         End Function
 

@@ -65,7 +65,7 @@ Public Class UsuariosController
     End Function
 
     Function Perfil(ByVal Id As Nullable(Of Integer)) As ActionResult
-      Dim _objUser As New Usuarios
+      Dim _objUser As Usuarios
       If Not Id.HasValue Then Id = SessionHelper.User.UserId
       If Id.Value <> SessionHelper.User.UserId AndAlso SessionHelper.User.RolId <> RolEnum.Administrador Then Return View("Error")
 
@@ -80,8 +80,7 @@ Public Class UsuariosController
     <HttpPost>
     Function AddUser(ByVal KeysCollections As FormCollection) As ActionResult
 
-      Dim _objUser As New Usuarios
-      _objUser = GetUser(KeysCollections)
+      Dim _objUser As Usuarios = GetUser(KeysCollections)
       _objUser.Password = KeysCollections("txtPassword")
 
       Dim _Id As Integer
@@ -103,8 +102,7 @@ Public Class UsuariosController
     End Function
     Function UpdateUser(ByVal KeysCollections As FormCollection) As ActionResult
 
-      Dim _objUser As New Usuarios
-      _objUser = GetUser(KeysCollections)
+      Dim _objUser As Usuarios = GetUser(KeysCollections)
       If _objUser.UserId <> SessionHelper.User.UserId AndAlso SessionHelper.User.RolId <> RolEnum.Administrador Then Return Content("0")
       Dim _result As Integer
       Try
